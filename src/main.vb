@@ -25,7 +25,7 @@ Public Class main
 
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling keeps the process alive; closing the window only hides it to the tray.
-        ' QuitApp ends with End, which does not pass through this handler.
+        ' Both Quit items end with End, which does not pass through this handler.
         e.Cancel = True
         NotifyIcon1.Visible = True
         NotifyIcon1.ShowBalloonTip(200)
@@ -205,7 +205,7 @@ Public Class main
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\disconnect.bat")
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\connection.pbk")
         disco.Close()
-        Application.Exit()
+        End
 
     End Sub
 

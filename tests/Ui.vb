@@ -1,0 +1,116 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs every test body on one long-lived UI thread, as the program runs on its own, and pumps
+''' that thread's messages while a test waits for a worker, a timer or a slide.
+''' </summary>
+Friend Module Ui
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private ReadOnly uiThread As Thread = StartUiThread()
+
+    Private Function StartUiThread() As Thread
+        Dim t As New Thread(Sub()
+                                For Each item In work.GetConsumingEnumerable()
+                                    item()
+                                Next
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    Sub Run(body As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim
+            work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    Sub PumpUntil(condition As Func(Of Boolean), what As String, Optional seconds As Integer = 30)
+        Dim limit = DateTime.Now.AddSeconds(seconds)
+        While Not condition() AndAlso DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(5)
+        End While
+        Assert.True(condition(), "timed out waiting for " & what)
+    End Sub
+
+    Sub Pump(milliseconds As Integer)
+        Dim limit = DateTime.Now.AddMilliseconds(milliseconds)
+        While DateTime.Now < limit
+            Application.DoEvents()
+            Thread.Sleep(5)
+        End While
+    End Sub
+
+    ''' <summary>Raises a control's event as the mouse does, through its protected On... method.</summary>
+    Sub Raise(target As Control, method As String, args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
+    Sub Click(target As Control)
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a main window as the program does. The update check's prompt is modal, so its worker
+    ''' is let go before it can report; UpdateTests reads that worker's result itself.
+    ''' </summary>
+    Function OpenMain() As main
+        Dim window As New main()
+        window.Show()
+        window.updatecheck = Nothing
+        Return window
+    End Function
+
+    ''' <summary>Clicks the window's Connect/Disconnect button and waits for the worker's outcome.</summary>
+    Sub ClickConnect(window As main)
+        window.cnctbtn.PerformClick()
+        PumpUntil(Function() Not window.BackgroundWorker1.IsBusy, "the connect worker")
+    End Sub
+
+    ReadOnly Property Connections As String
+        Get
+            Return Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/SurfOpenly Connections"
+        End Get
+    End Property
+
+    ''' <summary>Runs body while a host name that with-standins maps to this machine does not resolve.</summary>
+    Sub WithoutHost(name As String, body As Action)
+        Dim hosts = IO.File.ReadAllText("/etc/hosts")
+        IO.File.WriteAllText("/etc/hosts", hosts.Replace(" " & name, ""))
+        Try
+            body()
+        Finally
+            IO.File.WriteAllText("/etc/hosts", hosts)
+        End Try
+    End Sub
+
+    ReadOnly Property Settings As Global.SurfOpenly.My.MySettings
+        Get
+            Return Global.SurfOpenly.My.MySettings.Default
+        End Get
+    End Property
+
+    ReadOnly Property Forms As Global.SurfOpenly.My.MyProject.MyForms
+        Get
+            Return Global.SurfOpenly.My.MyProject.Forms
+        End Get
+    End Property
+End Module
