@@ -418,7 +418,7 @@ Public Class main
 
     ''' <summary>
     ''' Reverse of errtimer1: it slides the message from 200 back to -350 in 11 ticks and stops only
-    ''' at exactly -350.
+    ''' at exactly -350. errtimer1 waits for it, so it does not wait for errtimer1.
     ''' </summary>
     Private Sub errtimer2_Tick(sender As Object, e As EventArgs) Handles errtimer2.Tick
         Dim loc As Point = status.Location
@@ -426,9 +426,7 @@ Public Class main
             errtimer2.Stop()
             Exit Sub
         End If
-        If errtimer1.Enabled = False Then
-            status.Location = New Point(status.Location.X - 50, status.Location.Y)
-        End If
+        status.Location = New Point(status.Location.X - 50, status.Location.Y)
     End Sub
 
 

@@ -12,9 +12,17 @@ Imports System.Threading
 Friend Module Ui
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly uiThread As Thread = StartUiThread()
+    Friend unhandled As Exception
 
+    ''' <summary>
+    ''' Mono answers an exception that an event handler leaves unhandled with Application.Exit,
+    ''' which hides every main window; the test that pumped it fails instead. A message that
+    ''' arrives for a window a test has already disposed is not the program's fault.
+    ''' </summary>
     Private Function StartUiThread() As Thread
         Dim t As New Thread(Sub()
+                                AddHandler Application.ThreadException,
+                                    Sub(sender, e) If Not TypeOf e.Exception Is ObjectDisposedException Then unhandled = e.Exception
                                 For Each item In work.GetConsumingEnumerable()
                                     item()
                                 Next
@@ -30,7 +38,9 @@ Friend Module Ui
         Using done As New ManualResetEventSlim
             work.Add(Sub()
                          Try
+                             unhandled = Nothing
                              body()
+                             failure = unhandled
                          Catch ex As Exception
                              failure = ex
                          Finally
@@ -69,20 +79,27 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Shows a main window as the program does. The update check's prompt is modal, so its worker
-    ''' is let go before it can report; UpdateTests reads that worker's result itself.
+    ''' Shows a main window as the program does, with an update check that downloads but does not
+    ''' report: its prompt is modal. UpdateTests reads the downloaded version itself.
     ''' </summary>
     Function OpenMain() As main
         Dim window As New main()
+        window.updatecheck = New QuietWorker()
         window.Show()
-        window.updatecheck = Nothing
         Return window
     End Function
+
+    Private Class QuietWorker
+        Inherits ComponentModel.BackgroundWorker
+
+        Protected Overrides Sub OnRunWorkerCompleted(e As ComponentModel.RunWorkerCompletedEventArgs)
+        End Sub
+    End Class
 
     ''' <summary>Clicks the window's Connect/Disconnect button and waits for the worker's outcome.</summary>
     Sub ClickConnect(window As main)
         window.cnctbtn.PerformClick()
-        PumpUntil(Function() Not window.BackgroundWorker1.IsBusy, "the connect worker")
+        PumpUntil(Function() Not window.BackgroundWorker1.IsBusy AndAlso Not window.cnctngicon.Visible, "the connect worker")
     End Sub
 
     ReadOnly Property Connections As String
