@@ -23,7 +23,7 @@ Public Class ConnectionTests
 
     <Fact>
     Sub FailedConnectShowsTheMessageAndTheFeedbackPanelOnce()
-        Dim failing = IO.Path.Combine(IO.Path.GetTempPath(), "failing-rasdial")
+        Dim failing = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "failing-rasdial")
         IO.Directory.CreateDirectory(failing)
         IO.File.WriteAllText(failing & "/rasdial", "#!/bin/sh" & vbLf & "echo 'Remote Access error 800 - The remote connection was not made.'" & vbLf & "exit 1" & vbLf)
         Process.Start("chmod", "+x """ & failing & "/rasdial""").WaitForExit()
