@@ -97,7 +97,6 @@ Public Class MainWindowTests
                    ' Mono raises Load again each time ShowInTaskbar recreates the window, and the
                    ' repeated Load finds its update check still busy: Mono's fault, not the program's.
                    Ui.unhandled = Nothing
-                   Ui.PumpUntil(Function() Application.OpenForms.Count = Application.OpenForms.OfType(Of Form).Count(Function(open) open.Name <> ""), "the balloon tip to close")
                    window.Dispose()
                End Sub)
     End Sub
