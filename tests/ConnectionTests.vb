@@ -37,9 +37,12 @@ Public Class ConnectionTests
                        Assert.Equal("Connect", window.cnctbtn.Text)
                        Ui.PumpUntil(Function() window.status.Left = 200 AndAlso window.Panel2.Left = 0, "the message and the feedback panel")
                        Assert.True(Ui.Settings.firstvisit)
+                       ' A second failure, reported while the message still slides out (slowed down here):
+                       ' it slides back in, and the feedback panel stays out.
+                       window.errtimer2.Interval = 200
                        window.Panel2.Left = -350
                        Ui.ClickConnect(window)
-                       Ui.PumpUntil(Function() Not window.errtimer1.Enabled AndAlso Not window.errtimer2.Enabled, "the message " & window.status.Left & window.errtimer1.Enabled & window.errtimer2.Enabled & window.cnctbtn.Text)
+                       Ui.PumpUntil(Function() Not window.errtimer1.Enabled AndAlso Not window.errtimer2.Enabled, "the message")
                        Assert.Equal(200, window.status.Left)
                        Assert.Equal(-350, window.Panel2.Left)
                        window.Dispose()
