@@ -35,11 +35,15 @@ Public Class ConnectionTests
                        Dim window = Ui.OpenMain()
                        Ui.ClickConnect(window)
                        Assert.Equal("Connect", window.cnctbtn.Text)
-                       Ui.PumpUntil(Function() window.status.Left = 200 AndAlso window.Panel2.Left = 0, "the message and the feedback panel")
+                       Ui.PumpUntil(Function() Not window.errtimer1.Enabled AndAlso Not window.panel2timer.Enabled, "the message and the feedback panel")
+                       Assert.Equal(200, window.status.Left)
+                       Assert.Equal(0, window.Panel2.Left)
                        Assert.True(Ui.Settings.firstvisit)
-                       ' A second failure, reported while the message still slides out (slowed down here):
-                       ' it slides back in, and the feedback panel stays out.
+                       ' A second failure, reported while the message slides out (slowed down here): it
+                       ' slides back in, and the feedback panel stays out.
                        window.errtimer2.Interval = 200
+                       window.errtimer2.Start()
+                       Ui.PumpUntil(Function() window.status.Left < 200, "the slide-out")
                        window.Panel2.Left = -350
                        Ui.ClickConnect(window)
                        Ui.PumpUntil(Function() Not window.errtimer1.Enabled AndAlso Not window.errtimer2.Enabled, "the message")
