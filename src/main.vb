@@ -205,6 +205,7 @@ Public Class main
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\disconnect.bat")
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\connection.pbk")
         disco.Close()
+        NotifyIcon1.Visible = False
         End
 
     End Sub
@@ -574,6 +575,7 @@ Public Class main
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\disconnect.bat")
         File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\connection.pbk")
         disco.Close()
+        NotifyIcon1.Visible = False
         End
 
     End Sub
