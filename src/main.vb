@@ -113,6 +113,7 @@ Public Class main
         ' same process name is running.
         If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
             MsgBox("SurfOpenly is already running in background.", MsgBoxStyle.Exclamation)
+            NotifyIcon1.Visible = False
             End
         End If
     End Sub
