@@ -26,6 +26,7 @@ Public Class ComboIcon
         imageSize = Me.ImageList.ImageSize
         Dim bounds As New Rectangle
         bounds = e.Bounds
+        Dim textBrush As New SolidBrush(e.ForeColor)
         Try
             ' An item that is not a ComboBoxIconItem fails this cast, and so does an index of -1.
             ' Both go to the Catch, which draws plain text with no icon.
@@ -36,18 +37,19 @@ Public Class ComboIcon
                 Me.ImageList.Draw(e.Graphics, bounds.Left, bounds.Top + 1, comboBoxItem.ImageIndex)
                 ' With 16-pixel images, the text starts 16 + 20 = 36 pixels right of the item's
                 ' left edge.
-                e.Graphics.DrawString(comboBoxItem.Text, e.Font, New SolidBrush(e.ForeColor), bounds.Left + imageSize.Width + 20, bounds.Top + 3)
+                e.Graphics.DrawString(comboBoxItem.Text, e.Font, textBrush, bounds.Left + imageSize.Width + 20, bounds.Top + 3)
             Else
-                e.Graphics.DrawString(comboBoxItem.Text, e.Font, New SolidBrush(e.ForeColor), bounds.Left, bounds.Top + 3)
+                e.Graphics.DrawString(comboBoxItem.Text, e.Font, textBrush, bounds.Left, bounds.Top + 3)
 
             End If
         Catch ex As Exception
             If e.Index <> -1 Then
-                e.Graphics.DrawString(Me.Items(e.Index).ToString, e.Font, New SolidBrush(e.ForeColor), bounds.Left, bounds.Top + 3)
+                e.Graphics.DrawString(Me.Items(e.Index).ToString, e.Font, textBrush, bounds.Left, bounds.Top + 3)
             Else
-                e.Graphics.DrawString(Me.Text, e.Font, New SolidBrush(e.ForeColor), bounds.Left, bounds.Top + 3)
+                e.Graphics.DrawString(Me.Text, e.Font, textBrush, bounds.Left, bounds.Top + 3)
             End If
         End Try
+        textBrush.Dispose()
         MyBase.OnDrawItem(e)
     End Sub
 

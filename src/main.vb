@@ -47,7 +47,7 @@ Public Class main
         ' exists, and DoWork checks again in case it was removed while running.
         If IO.Directory.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections") = False Then
             IO.Directory.CreateDirectory(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections")
-            File.Create(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\logs.txt")
+            File.Create(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\logs.txt").Close()
         End If
         ' Runs before the server list is filled, so a second copy exits without touching settings
         ' or the registry.
@@ -97,10 +97,12 @@ Public Class main
         ' CreateSubKey creates the key or opens it if present. The key is then reopened writable
         ' by path so the next line can store the version.
         stratupreg = Registry.CurrentUser.OpenSubKey("SOFTWARE", True).CreateSubKey("SurfOpenly")
+        stratupreg.Close()
         stratupreg = Registry.CurrentUser.OpenSubKey("SOFTWARE\SurfOpenly", True)
         ' The "ver" value written here is what the update check compares the downloaded text
         ' against. The running version therefore comes from the about window's label.
         stratupreg.SetValue("ver", about.Label4.Text)
+        stratupreg.Close()
         updatecheck.RunWorkerAsync()
         If My.Settings.nevershowagain = False Then
             adblock.Show()
@@ -164,12 +166,12 @@ Public Class main
     End Sub
 
     ''' <summary>
-    ''' Ticks every 5000 ms while connected. Only an exception from Ping resets the UI to
-    ''' disconnected; the Boolean result is not checked.
+    ''' Ticks every 5000 ms while connected. A ping that throws or times out (returns False) resets
+    ''' the UI to disconnected.
     ''' </summary>
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles cnctchkr.Tick
         Try
-            My.Computer.Network.Ping("www.Google.com")
+            If My.Computer.Network.Ping("www.Google.com") = False Then Throw New TimeoutException()
         Catch ex As Exception
             cnctbtn.Text = "Connect"
             prctionlabel.Text = "Freedom OFF"
@@ -349,16 +351,16 @@ Public Class main
                     ' Only the connect script is removed on success. The phonebook stays until
                     ' disconnect or quit deletes it.
                     File.Delete(System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\SurfOpenly Connections\connect.bat")
-                    ' Loads a page in the hidden browser once the link is up. DocumentCompleted
-                    ' then clicks that page's button, if it has one.
+                    ' Loads a page in the hidden browser, through the UI thread that owns it, once the
+                    ' link is up. DocumentCompleted then clicks that page's button, if it has one.
                     If ComboIcon1.SelectedItem.ToString() = "Canada Server 2" Then
-                        WebBrowser1.Navigate("http://ca.newfreevpn.com")
+                        Me.Invoke(Sub() WebBrowser1.Navigate("http://ca.newfreevpn.com"))
                     ElseIf ComboIcon1.SelectedItem.ToString() = "UK Server 1" = True Then
-                        WebBrowser1.Navigate("http://uk.newfreevpn.com/")
+                        Me.Invoke(Sub() WebBrowser1.Navigate("http://uk.newfreevpn.com/"))
                     ElseIf ComboIcon1.SelectedItem.ToString() = "Canada Server 3" = True Then
-                        WebBrowser1.Navigate("http://ca.ufreevpn.com/")
+                        Me.Invoke(Sub() WebBrowser1.Navigate("http://ca.ufreevpn.com/"))
                     Else
-                        WebBrowser1.Navigate("http://www.yahoo.com")
+                        Me.Invoke(Sub() WebBrowser1.Navigate("http://www.yahoo.com"))
                     End If
                     connect.Close()
                 Else
@@ -631,6 +633,7 @@ Public Class main
             ' Unchecking keeps the value name and sets its command to an empty string.
             stratupreg.SetValue("SurfOpenly", "")
         End If
+        stratupreg.Close()
     End Sub
 
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles autoprotect.Click
@@ -682,6 +685,7 @@ Public Class main
 
 
             End If
+            stratupreg.Close()
         End If
     End Sub
 

@@ -85,6 +85,11 @@ Public Class ConnectionTests
                    Assert.Equal("Freedom OFF", window.prctionlabel.Text)
                    Assert.True(window.ComboIcon1.Enabled)
                    Ui.PumpUntil(Function() window.status.Left = 200, "the message")
+                   Ui.ClickConnect(window)
+                   Assert.True(window.cnctchkr.Enabled)
+                   Ui.WithoutPingReplies(Sub() Ui.PumpUntil(Function() Not window.cnctchkr.Enabled, "a timed-out ping", 10))
+                   Assert.Equal("Connect", window.cnctbtn.Text)
+                   Assert.True(window.ComboIcon1.Enabled)
                    window.Dispose()
                End Sub)
     End Sub

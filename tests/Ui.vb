@@ -119,6 +119,18 @@ Friend Module Ui
         End Try
     End Sub
 
+    ''' <summary>Runs body while this machine answers no ping, so a ping times out instead of throwing.</summary>
+    Sub WithoutPingReplies(body As Action)
+        Const ignore = "/proc/sys/net/ipv4/icmp_echo_ignore_all"
+        Dim before = IO.File.ReadAllText(ignore)
+        IO.File.WriteAllText(ignore, "1")
+        Try
+            body()
+        Finally
+            IO.File.WriteAllText(ignore, before)
+        End Try
+    End Sub
+
     ReadOnly Property Settings As Global.SurfOpenly.My.MySettings
         Get
             Return Global.SurfOpenly.My.MySettings.Default
