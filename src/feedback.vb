@@ -6,7 +6,7 @@ Public Class feedback
     ''' result. It is reset after each result is shown.
     ''' </summary>
     Dim mailsent As Boolean = False
-    Private Sub TextBox1_MouseClick(sender As System.Object, e As System.EventArgs) Handles uname.MouseClick
+    Private Sub uname_MouseClick(sender As System.Object, e As System.EventArgs) Handles uname.MouseClick
         ' This compares against the placeholder literal. Text the user typed that equals "Name"
         ' exactly is also cleared.
         If uname.Text = "Name" Then
@@ -15,14 +15,14 @@ Public Class feedback
         End If
     End Sub
 
-    Private Sub TextBox1_Gotfoucs(sender As System.Object, e As System.EventArgs) Handles uname.GotFocus
+    Private Sub uname_GotFocus(sender As System.Object, e As System.EventArgs) Handles uname.GotFocus
         If uname.Text = "Name" Then
             uname.Text = ""
             uname.ForeColor = Color.Black
         End If
     End Sub
 
-    Private Sub name_LostFocus(sender As System.Object, e As System.EventArgs) Handles uname.LostFocus
+    Private Sub uname_LostFocus(sender As System.Object, e As System.EventArgs) Handles uname.LostFocus
         If uname.Text = "" Then
             uname.Text = "Name"
             uname.ForeColor = Color.LightGray
@@ -66,7 +66,7 @@ Public Class feedback
         End If
     End Sub
 
-    Private Sub msg_Lostfocus(sender As System.Object, e As System.EventArgs) Handles msg.LostFocus
+    Private Sub msg_LostFocus(sender As System.Object, e As System.EventArgs) Handles msg.LostFocus
         If msg.Text = "" Then
             msg.Text = "Feedback or Suggestion"
             msg.ForeColor = Color.LightGray
@@ -74,7 +74,7 @@ Public Class feedback
     End Sub
     Private Sub msg_TextChanged(sender As System.Object, e As System.EventArgs) Handles msg.TextChanged
     End Sub
-    Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles sendbtn.Click
+    Private Sub sendbtn_Click(sender As System.Object, e As System.EventArgs) Handles sendbtn.Click
         Try
             ' RunWorkerAsync throws while a send is still running. The empty Catch makes extra
             ' clicks do nothing, and the animation appears only when a send actually starts.

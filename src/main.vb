@@ -23,7 +23,7 @@ Public Class main
 
     End Sub
 
-    Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub main_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling keeps the process alive; closing the window only hides it to the tray.
         ' Both Quit items end with End, which does not pass through this handler.
         e.Cancel = True
@@ -38,7 +38,7 @@ Public Class main
     ''' handler treats empty as no update information.
     ''' </summary>
     Dim readver = ""
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
         ' The offsets are the 727x392 client size plus a 6-pixel margin, placing the form at the
         ' bottom-right of the working area. On a 1920x1040 working area it lands at (1187, 642).
@@ -121,7 +121,7 @@ Public Class main
     End Sub
     Dim errorcnct As Boolean = False
     Dim chkcnct As Boolean = False
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cnctbtn.Click
+    Private Sub cnctbtn_Click(sender As Object, e As EventArgs) Handles cnctbtn.Click
         ' X = 200 is the shown position of the error message. errtimer2 slides it back off-screen
         ' before a new attempt.
         If status.Location.X = 200 Then
@@ -169,7 +169,7 @@ Public Class main
     ''' Ticks every 5000 ms while connected. A ping that throws or times out (returns False) resets
     ''' the UI to disconnected.
     ''' </summary>
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles cnctchkr.Tick
+    Private Sub cnctchkr_Tick(sender As Object, e As EventArgs) Handles cnctchkr.Tick
         Try
             If My.Computer.Network.Ping("www.Google.com") = False Then Throw New TimeoutException()
         Catch ex As Exception
@@ -400,7 +400,7 @@ Public Class main
 
 
 
-    Private Sub Label4_Click(sender As Object, e As EventArgs) Handles prctionlabel.Click
+    Private Sub prctionlabel_Click(sender As Object, e As EventArgs) Handles prctionlabel.Click
 
     End Sub
 
@@ -465,14 +465,14 @@ Public Class main
     ''' <summary>
     ''' Hides to the tray like the close button, but leaves WindowState untouched.
     ''' </summary>
-    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles minimizeapp.Click
+    Private Sub minimizeapp_Click(sender As Object, e As EventArgs) Handles minimizeapp.Click
         NotifyIcon1.Visible = True
         NotifyIcon1.ShowBalloonTip(200)
         Me.Hide()
         Me.ShowInTaskbar = False
     End Sub
 
-    Private Sub PictureBox3_MouseEnter(sender As Object, e As EventArgs) Handles minimizeapp.MouseEnter
+    Private Sub minimizeapp_MouseEnter(sender As Object, e As EventArgs) Handles minimizeapp.MouseEnter
         minimizeapp.Image = My.Resources.minimize2
     End Sub
 
@@ -492,7 +492,7 @@ Public Class main
         End If
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub main_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
         If ismove Then
             ' Adds how far the cursor moved from the grab point, so the form follows the mouse
             ' without jumping.
@@ -510,7 +510,7 @@ Public Class main
     ''' The form has no border style, so a 1-pixel gray frame is drawn. Width - 1 and Height - 1
     ''' keep the right and bottom edges inside the client area.
     ''' </summary>
-    Private Sub Form1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub main_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim r As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
         e.Graphics.DrawRectangle(Pens.Gray, r)
     End Sub
@@ -583,7 +583,7 @@ Public Class main
 
     End Sub
 
-    Private Sub PictureBox2_MouseDown(sender As Object, e As MouseEventArgs) Handles settingsofapp.MouseDown
+    Private Sub settingsofapp_MouseDown(sender As Object, e As MouseEventArgs) Handles settingsofapp.MouseDown
         If e.Button = MouseButtons.Left Then
             ' Shows the menu relative to the form, 12 px right of and below the settings icon's
             ' corner.
@@ -636,7 +636,7 @@ Public Class main
         stratupreg.Close()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles autoprotect.Click
+    Private Sub autoprotect_Click(sender As Object, e As EventArgs) Handles autoprotect.Click
         If autoprotect.Checked = True Then
             My.Settings.atoprotect = True
             My.Settings.Save()
@@ -646,7 +646,7 @@ Public Class main
         End If
     End Sub
 
-    Private Sub Form1_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
+    Private Sub main_ParentChanged(sender As Object, e As EventArgs) Handles Me.ParentChanged
 
     End Sub
 
