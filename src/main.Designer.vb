@@ -149,7 +149,7 @@ Partial Class main
         'notificationcontext
         '
         Me.notificationcontext.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowAppToolStripMenuItem, Me.QuitToolStripMenuItem})
-        Me.notificationcontext.Name = "ContextMenuStrip1"
+        Me.notificationcontext.Name = "notificationcontext"
         Me.notificationcontext.Size = New System.Drawing.Size(148, 88)
         '
         'ShowAppToolStripMenuItem
@@ -289,7 +289,7 @@ Partial Class main
         'settingsmenu
         '
         Me.settingsmenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.strtupopen, Me.autoprotect, Me.AdblockPlusToolStripMenuItem, Me.FeedbackSuggestionsToolStripMenuItem, Me.CheckForUpdatesToolStripMenuItem, Me.AboutToolStripMenuItem, Me.QuitAppToolStripMenuItem})
-        Me.settingsmenu.Name = "ContextMenuStrip1"
+        Me.settingsmenu.Name = "settingsmenu"
         Me.settingsmenu.Size = New System.Drawing.Size(221, 158)
         '
         'strtupopen
