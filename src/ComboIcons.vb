@@ -21,11 +21,9 @@ Public Class ComboIcon
     Protected Overrides Sub OnDrawItem(e As System.Windows.Forms.DrawItemEventArgs)
         e.DrawBackground()
         e.DrawFocusRectangle()
-        Dim comboBoxItem As New ComboBoxIconItem
-        Dim imageSize As New Size
-        imageSize = Me.ImageList.ImageSize
-        Dim bounds As New Rectangle
-        bounds = e.Bounds
+        Dim comboBoxItem As ComboBoxIconItem
+        Dim imageSize As Size = Me.ImageList.ImageSize
+        Dim bounds As Rectangle = e.Bounds
         Dim textBrush As New SolidBrush(e.ForeColor)
         Try
             ' An item that is not a ComboBoxIconItem fails this cast, and so does an index of -1.

@@ -126,8 +126,6 @@ Public Class feedback
             smg.EnableSsl = True
             smg.Host = "smtp.live.com" 'for gmail - smtp.gmail.com, for outlook - smtp.live.com
 
-            mailMsg = New Net.Mail.MailMessage
-
             mailMsg.From = New MailAddress("sender@mail.example")
             mailMsg.To.Add("recipient@mail.example")
 
