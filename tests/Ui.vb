@@ -110,24 +110,22 @@ Friend Module Ui
 
     ''' <summary>Runs body while a host name that with-standins maps to this machine does not resolve.</summary>
     Sub WithoutHost(name As String, body As Action)
-        Dim hosts = IO.File.ReadAllText("/etc/hosts")
-        IO.File.WriteAllText("/etc/hosts", hosts.Replace(" " & name, ""))
-        Try
-            body()
-        Finally
-            IO.File.WriteAllText("/etc/hosts", hosts)
-        End Try
+        WithFileText("/etc/hosts", IO.File.ReadAllText("/etc/hosts").Replace(" " & name, ""), body)
     End Sub
 
     ''' <summary>Runs body while this machine answers no ping, so a ping times out instead of throwing.</summary>
     Sub WithoutPingReplies(body As Action)
-        Const ignore = "/proc/sys/net/ipv4/icmp_echo_ignore_all"
-        Dim before = IO.File.ReadAllText(ignore)
-        IO.File.WriteAllText(ignore, "1")
+        WithFileText("/proc/sys/net/ipv4/icmp_echo_ignore_all", "1", body)
+    End Sub
+
+    ''' <summary>Runs body while the file at path holds text, then puts back what it held.</summary>
+    Private Sub WithFileText(path As String, text As String, body As Action)
+        Dim before = IO.File.ReadAllText(path)
+        IO.File.WriteAllText(path, text)
         Try
             body()
         Finally
-            IO.File.WriteAllText(ignore, before)
+            IO.File.WriteAllText(path, before)
         End Try
     End Sub
 
